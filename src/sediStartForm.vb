@@ -390,7 +390,7 @@ Public Class sediStartForm
         Dim don As String = ""
         Try
             Dim myWebClient As New System.Net.WebClient
-            don = myWebClient.DownloadString("https://www.softvendor.example/core-public/scripts4apps/hiddis-pass-recovery.pl?email=" & Uri.EscapeDataString(emailDelDUENO) & "&np=" & npass)
+            don = myWebClient.DownloadString(sysConnect.serverURL() & "/core-public/scripts4apps/hiddis-pass-recovery.pl?email=" & Uri.EscapeDataString(emailDelDUENO) & "&np=" & npass)
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation, softwareTitle)
         End Try

@@ -332,6 +332,10 @@ Module sysCore
     Private p_lngErr As Integer
     Private l_lkwkst As Integer
 
+    Public Enum POWER_PARAM
+        SPI_GETSCREENSAVERRUNNING = &H72
+    End Enum
+
     Public Function getProgramSettingsDirectoryIn_AppDataRoaming() As String
         Dim targetDir As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & JupiterSettings.SCN & Application.ProductVersion.Split(".")(0)
         If Not checkFolder(targetDir) Then
