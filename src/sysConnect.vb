@@ -53,13 +53,21 @@ Module sysConnect
             Dim stream As IO.Stream = Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("hiddis." & textFile & languageCode & ".txt")
             If stream Is Nothing Then Continue For
             Dim reader As New IO.StreamReader(stream)
-            For Each line As String In reader.ReadToEnd().Split(vbLf)
-                line = line.Replace(vbCr, "")
-                If InStr(line, "=") > 0 Then texts(line.Substring(0, line.IndexOf("="))) = line.Substring(line.IndexOf("=") + 1)
+            For Each text As DictionaryEntry In readNameValues(reader.ReadToEnd())
+                texts(text.Key) = text.Value
             Next
             reader.Close()
         Next
         Return texts
+    End Function
+
+    ' The NAME=VALUE lines of a text file or of the server's answer
+    Private Function readNameValues(ByVal lines As String) As Hashtable
+        Dim values As New Hashtable()
+        For Each line As String In lines.Replace(vbCr, "").Split(vbLf)
+            If InStr(line, "=") > 0 Then values(line.Substring(0, line.IndexOf("="))) = line.Substring(line.IndexOf("=") + 1)
+        Next
+        Return values
     End Function
 
     Public Sub postInitialization(ByVal theForm As Form)
@@ -100,17 +108,11 @@ Module sysConnect
                 Dim errorText As String = ""
                 Try
                     Dim myWebClient As New System.Net.WebClient
-                    Dim answer As String = Text.Encoding.UTF8.GetString(myWebClient.UploadValues(serverURL() & "/core-public/scripts4apps/connect.pl", request))
-                    For Each line As String In answer.Split(vbLf)
-                        line = line.Replace(vbCr, "")
-                        If InStr(line, "=") = 0 Then Continue For
-                        Dim valueName As String = line.Substring(0, line.IndexOf("="))
-                        If valueName = "ERROR" Then
-                            errorText = line.Substring(line.IndexOf("=") + 1)
-                        Else
-                            sSave(valueName, line.Substring(line.IndexOf("=") + 1))
-                        End If
+                    Dim answer As Hashtable = readNameValues(Text.Encoding.UTF8.GetString(myWebClient.UploadValues(serverURL() & "/core-public/scripts4apps/connect.pl", request)))
+                    For Each value As DictionaryEntry In answer
+                        If value.Key <> "ERROR" Then sSave(value.Key, value.Value)
                     Next
+                    errorText = answer("ERROR") & ""
                     If Len(errorText) = 0 Then sSave("ConnectToServer-Recent", getUnixTime(DateTime.UtcNow))
                 Catch ex As Exception
                     errorText = ex.Message

@@ -16,12 +16,7 @@ Public Class DiskTests
         Dim mainWindow As sediStartForm = startMainWindow()
         Assert.Equal("X: Hidden disk", mainWindow.ListView1.Items.Cast(Of ListViewItem).Single().Text)
         Assert.True(IO.Directory.Exists(sediProcedures.SD_Folder & "\1"))
-        Dim controls As New List(Of Control)({mainWindow})
-        For i As Integer = 0 To Integer.MaxValue
-            If i >= controls.Count Then Exit For
-            controls.AddRange(controls(i).Controls.Cast(Of Control))
-        Next
-        Assert.DoesNotContain(controls, Function(c) c.Text.Contains("Error: no translation"))
+        Assert.DoesNotContain(allControls(mainWindow), Function(c) c.Text.Contains("Error: no translation"))
     End Sub
 
     <Fact>

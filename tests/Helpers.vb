@@ -91,12 +91,7 @@ Public Module Helpers
             answerTimer.Stop()
             Dim messageText As FieldInfo = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             record(If(messageText Is Nothing, window.Text, messageText.GetValue(window)))
-            Dim buttons As New List(Of Button)
-            Dim controls As New List(Of Control)({window})
-            For i As Integer = 0 To Integer.MaxValue
-                If i >= controls.Count Then Exit For
-                controls.AddRange(controls(i).Controls.Cast(Of Control))
-            Next
+            Dim controls As List(Of Control) = allControls(window)
             Dim answer As String = If(answers.Count > 0, answers.Dequeue(), "")
             Dim choice As Button = controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = answer)
             If choice Is Nothing And messageText IsNot Nothing Then choice = controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Yes" Or b.Text = "OK")
@@ -105,6 +100,15 @@ Public Module Helpers
             answerTimer.Start()
         Next
     End Sub
+
+    Public Function allControls(ByVal window As Form) As List(Of Control)
+        Dim controls As New List(Of Control)({window})
+        For i As Integer = 0 To Integer.MaxValue
+            If i >= controls.Count Then Exit For
+            controls.AddRange(controls(i).Controls.Cast(Of Control))
+        Next
+        Return controls
+    End Function
 
     Public Sub record(ByVal line As String)
         messagesShown.Add(line)
