@@ -519,14 +519,21 @@ Public Class sediStartForm
         If (sysCore.checkFolder(Application.StartupPath & "\DiskImages") = True) Then
             Me.OpenFileDialog1.InitialDirectory = Application.StartupPath & "\DiskImages"
         Else
-            Me.OpenFileDialog1.InitialDirectory = 25
+            Me.OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.CommonDesktopDirectory)
         End If
         If (Me.OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             FileCopy(Me.OpenFileDialog1.FileName, sediProcedures.SD_Folder & "\" & sediProcedures.SD_ActivePartitionNumber & ".png")
             Dim strm As New IO.FileStream(sediProcedures.SD_Folder & "\" & sediProcedures.SD_ActivePartitionNumber & ".png", IO.FileMode.Open, IO.FileAccess.Read)
-            Dim diskImage As Image = Image.FromStream(strm)
-            strm.Close()
-            Me.PictureBox1.Image = diskImage
+            Try
+                Dim diskImage As Image = Image.FromStream(strm)
+                strm.Close()
+                Me.PictureBox1.Image = diskImage
+            Catch ex As Exception
+                strm.Close()
+                MsgBox(ex.Message, vbExclamation, softwareTitle)
+                Me.PictureBox1.Image = My.Resources.disk
+                sysCore.killFileIfExists(sediProcedures.SD_Folder & "\" & sediProcedures.SD_ActivePartitionNumber & ".png")
+            End Try
         Else
             Me.PictureBox1.Image = My.Resources.disk
             sysCore.killFileIfExists(sediProcedures.SD_Folder & "\" & sediProcedures.SD_ActivePartitionNumber & ".png")

@@ -4,7 +4,7 @@ Module sysCore
     Public languagePairsE As New Hashtable()
     Public softwareActivated As Boolean = False
 
-    Private Delegate Sub setLabelTxtInvoker(ByVal text As String, ByVal lbl As Label)
+    Private Delegate Sub setLabelTxtInvoker(ByVal text As String, ByVal cntrl As Control)
 
     Public Function whichUPDATEavailable() As Integer
 
@@ -658,7 +658,7 @@ Module sysCore
             Dim buffer() As Byte = Convert.FromBase64String(sQueryString)
             des.Key = md5.ComputeHash(System.Text.Encoding.ASCII.GetBytes(Password))
             des.IV = lbtVector
-            decrypt = System.Text.Encoding.ASCII.GetString(des.CreateDecryptor().TransformFinalBlock(buffer, 0, buffer.Length))
+            decrypt = System.Text.Encoding.UTF8.GetString(des.CreateDecryptor().TransformFinalBlock(buffer, 0, buffer.Length))
         Catch ex As Exception
             decrypt = ""
         Finally
@@ -675,7 +675,7 @@ Module sysCore
         Dim des As New Security.Cryptography.TripleDESCryptoServiceProvider
         Dim md5 As New Security.Cryptography.MD5CryptoServiceProvider
         Try
-            Dim buffer() As Byte = System.Text.Encoding.ASCII.GetBytes(sInputVal)
+            Dim buffer() As Byte = System.Text.Encoding.UTF8.GetBytes(sInputVal)
             des.Key = md5.ComputeHash(System.Text.Encoding.ASCII.GetBytes(Password))
             des.IV = lbtVector
             sInputVal = Convert.ToBase64String(des.CreateEncryptor().TransformFinalBlock(buffer, 0, buffer.Length))

@@ -277,6 +277,9 @@ Public Class sysProtocol_Settings
 
     Private Sub client_DownloadCompleted(sender As Object, e As AsyncCompletedEventArgs)
         If My.Computer.FileSystem.GetFileInfo(tempFileName4update).Length <> Int(sGet("System-SetupSize", "")) Then
+            updatesCaptionLabel.Text = getTranslation("S054")
+            Button3.Visible = True
+            Exit Sub
         End If
 
         LinkLabel16.Visible = True
@@ -502,9 +505,9 @@ Public Class sysProtocol_Settings
         Dim id As Integer = -1
         Dim Y As Integer = 0
 
+        Dim randomClass As New Random(My.Computer.Clock.TickCount)
         For i As Integer = 0 To namesOfStaff.Count - 1 ' step randomize
-            Dim randomClass As New Random(My.Computer.Clock.TickCount)
-            Dim randNumb As Integer = randomClass.Next(0, namesOfStaff.Count - 1)
+            Dim randNumb As Integer = randomClass.Next(0, namesOfStaff.Count)
 
             Dim temp As String = namesOfStaff(randNumb)
 

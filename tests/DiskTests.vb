@@ -202,7 +202,7 @@ Public Class DiskTests
     End Sub
 
     <Fact>
-    Public Sub PictureIsCopiedOrResetOnCancel()
+    Public Sub PictureIsCopiedOrResetOnCancelOrAFileThatIsNoPicture()
         Dim mainWindow As sediStartForm = startMainWindow()
         openDiskManager(mainWindow, "1")
         savePicture(IO.Path.GetFullPath("chosen.png"))
@@ -213,6 +213,14 @@ Public Class DiskTests
         Assert.Equal(New Size(24, 11), mainWindow.PictureBox1.Image.Size)
         mainWindow = startMainWindow()
         openDiskManager(mainWindow, "1")
+        click(mainWindow, "LinkLabel10")
+        Assert.False(IO.File.Exists(sediProcedures.SD_Folder & "\1.png"))
+        Assert.Equal(New Size(120, 120), mainWindow.PictureBox1.Image.Size)
+        mainWindow = startMainWindow()
+        openDiskManager(mainWindow, "1")
+        IO.File.WriteAllText("notes.png", "no picture")
+        mainWindow.OpenFileDialog1.FileName = IO.Path.GetFullPath("notes.png")
+        answers.Enqueue("Open")
         click(mainWindow, "LinkLabel10")
         Assert.False(IO.File.Exists(sediProcedures.SD_Folder & "\1.png"))
         Assert.Equal(New Size(120, 120), mainWindow.PictureBox1.Image.Size)

@@ -59,6 +59,13 @@ Public Class ServerTests
         Assert.True(settingsWindow.LinkLabel16.Visible)
         Assert.Equal(300001, New IO.FileInfo(IO.Path.GetTempPath() & "Hidden_Disk_9.99.exe").Length)
         Assert.Throws(Of ComponentModel.Win32Exception)(Sub() click(settingsWindow, "LinkLabel16"))
+        ' A setup that is no longer the one announced is not offered
+        Dim changedWindow As sysProtocol_Settings = startSettingsWindow()
+        AddHandler changedWindow.updatesCaptionLabel.TextChanged, Sub() If changedWindow.updatesCaptionLabel.Text = getTranslation("S056") Then IO.File.WriteAllBytes(IO.Path.Combine(setupFolder, "Hidden_Disk_9.99.exe"), New Byte(100) {})
+        click(changedWindow, "Button3")
+        pumpUntil(Function() changedWindow.Button3.Visible Or changedWindow.Button4.Visible)
+        Assert.False(changedWindow.Button4.Visible)
+        Assert.Equal(getTranslation("S054"), changedWindow.updatesCaptionLabel.Text)
     End Sub
 
     <Fact>
