@@ -4,7 +4,7 @@ Module sysCore
     Public languagePairsE As New Hashtable()
     Public softwareActivated As Boolean = False
 
-    Private Delegate Sub setLabelTxtInvoker(ByVal text As String, ByVal cntrl As Control)
+    Private Delegate Sub setControlTxtInvoker(ByVal text As String, ByVal cntrl As Control)
 
     Public Function whichUPDATEavailable() As Integer
 
@@ -112,11 +112,7 @@ Module sysCore
             End If
         Else
             If Len(supportedLanguages) > 0 Then
-                If supportedLanguages.IndexOf(getLanguage) > -1 Then
-                    getLanguage = getLanguage
-                Else
-                    getLanguage = "en"
-                End If
+                If supportedLanguages.IndexOf(getLanguage) = -1 Then getLanguage = "en"
             End If
         End If
         Return getLanguage
@@ -330,7 +326,6 @@ Module sysCore
     Private p_lngHwnd As Integer
     Private p_lngRtn As Integer
     Private p_lngErr As Integer
-    Private l_lkwkst As Integer
 
     Public Enum POWER_PARAM
         SPI_GETSCREENSAVERRUNNING = &H72
@@ -351,7 +346,7 @@ Module sysCore
     Public Sub backgroundWorker_setControlTxt(ByVal text As String, ByVal cntrl As Control)
         ' AVOID CROSS-THREADING - Controls created on one thread cannot be accessed other thread
         If cntrl.InvokeRequired Then
-            cntrl.Invoke(New setLabelTxtInvoker(AddressOf backgroundWorker_setControlTxt), text, cntrl)
+            cntrl.Invoke(New setControlTxtInvoker(AddressOf backgroundWorker_setControlTxt), text, cntrl)
         Else
             cntrl.Text = text
         End If
@@ -393,10 +388,10 @@ Module sysCore
         formOnWhichThisPanelLocated.SuspendLayout()
         panelName.Top = 0
         panelName.Left = 0
-        Dim formRelVert As Integer = (formOnWhichThisPanelLocated.Width - formOnWhichThisPanelLocated.ClientSize.Width) / 2
-        Dim formRelHoriz As Integer = formOnWhichThisPanelLocated.Height - formOnWhichThisPanelLocated.ClientSize.Height - 2 * formRelVert
-        formOnWhichThisPanelLocated.Width = panelName.width + (formRelVert * 2)
-        formOnWhichThisPanelLocated.Height = panelName.height + formRelHoriz + (formRelVert * 2)
+        Dim borderWidth As Integer = (formOnWhichThisPanelLocated.Width - formOnWhichThisPanelLocated.ClientSize.Width) / 2
+        Dim captionHeight As Integer = formOnWhichThisPanelLocated.Height - formOnWhichThisPanelLocated.ClientSize.Height - 2 * borderWidth
+        formOnWhichThisPanelLocated.Width = panelName.width + (borderWidth * 2)
+        formOnWhichThisPanelLocated.Height = panelName.height + captionHeight + (borderWidth * 2)
         formOnWhichThisPanelLocated.ResumeLayout()
         Application.DoEvents()
     End Sub
@@ -410,22 +405,22 @@ Module sysCore
     End Sub
 
     Public Sub runAppAsAdministrator(ByVal FilePath As String, ByVal Argums As String, ByVal WStyle As ProcessWindowStyle)
-        Dim lnr As Process = Nothing
-        Dim limnwstinf As New ProcessStartInfo
-        limnwstinf.FileName = FilePath
+        Dim startedProcess As Process = Nothing
+        Dim startInfo As New ProcessStartInfo
+        startInfo.FileName = FilePath
         If Environment.OSVersion.Version.Major >= 6 Then ' Windows Vista or higher
-            limnwstinf.Verb = "runas"
+            startInfo.Verb = "runas"
         Else ' No need to prompt for Administrator credentials on Windows XP
         End If
-        limnwstinf.Arguments = Argums
-        limnwstinf.WindowStyle = WStyle
-        limnwstinf.UseShellExecute = True
+        startInfo.Arguments = Argums
+        startInfo.WindowStyle = WStyle
+        startInfo.UseShellExecute = True
         Try
-            lnr = Process.Start(limnwstinf)
+            startedProcess = Process.Start(startInfo)
         Catch ex As Exception
 
         Finally
-            If Not lnr Is Nothing Then lnr.Dispose()
+            If Not startedProcess Is Nothing Then startedProcess.Dispose()
         End Try
     End Sub
 
@@ -500,16 +495,16 @@ Module sysCore
     End Function
 
     Public Function getMD5file(ByVal filePath As String) As String
-        Dim issuer As New Security.Cryptography.MD5CryptoServiceProvider
+        Dim md5 As New Security.Cryptography.MD5CryptoServiceProvider
         Try
             Dim ourFILE As New IO.FileStream(filePath, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, 8192)
-            issuer.ComputeHash(ourFILE)
+            md5.ComputeHash(ourFILE)
             ourFILE.Close()
         Catch ex As Exception
         End Try
         getMD5file = ""
         Try
-            Dim hash As Byte() = issuer.Hash
+            Dim hash As Byte() = md5.Hash
             Dim sb As New Text.StringBuilder
             For Each b As Byte In hash
                 sb.Append(String.Format("{0:X2}", b))
@@ -520,27 +515,27 @@ Module sysCore
     End Function
 
     Public Function getCRC32string(ByVal myString As String) As String
-        Dim start2work As UInteger = &HEDB88320UI
+        Dim polynomial As UInteger = &HEDB88320UI
         Dim crc32table(&HFF) As UInteger
-        Dim notimportantVal As UInteger = 0
-        Dim sampleU As UInteger
-        For sampleU = 0 To crc32table.Length - 1
-            notimportantVal = sampleU
+        Dim crcValue As UInteger = 0
+        Dim tableEntry As UInteger
+        For tableEntry = 0 To crc32table.Length - 1
+            crcValue = tableEntry
             For Z As Integer = 8 To 1 Step -1
-                If (notimportantVal And 1) = 1 Then
-                    notimportantVal = CType((notimportantVal >> 1) Xor start2work, UInteger)
+                If (crcValue And 1) = 1 Then
+                    crcValue = CType((crcValue >> 1) Xor polynomial, UInteger)
                 Else
-                    notimportantVal >>= 1
+                    crcValue >>= 1
                 End If
             Next
-            crc32table(sampleU) = notimportantVal
+            crc32table(tableEntry) = crcValue
         Next
         Dim myStringByte() As Byte = Text.Encoding.UTF8.GetBytes(myString)
         Dim localCRC As UInteger = UInteger.MaxValue
-        Dim kurwa As Byte
+        Dim tableIndex As Byte
         For e As Integer = 0 To myStringByte.Length - 1
-            kurwa = CType((localCRC And &HFF) Xor myStringByte(e), Byte)
-            localCRC = (localCRC >> 8) Xor crc32table(kurwa)
+            tableIndex = CType((localCRC And &HFF) Xor myStringByte(e), Byte)
+            localCRC = (localCRC >> 8) Xor crc32table(tableIndex)
         Next
         Return Hex(Not localCRC) ' bring it back to normal
     End Function
@@ -647,17 +642,17 @@ Module sysCore
     '/////////DON'T TRY TO SIMPLIFY IT BY SPLITING IN PARTS OR CHANGING THE ORDER - praise the lord instead  ///////
     '/////////////////////////////////////////////////////////////////////////////////////////////////////////////////
 
-    Private lbtVector() As Byte = {&HF0, &H3, &H2D, &H1D, &H0, &H4C, &HAD, &H3B}
+    Private initVector() As Byte = {&HF0, &H3, &H2D, &H1D, &H0, &H4C, &HAD, &H3B}
 
-    Public Function decrypt(ByVal sQueryString As String, ByVal Password As String) As String
+    Public Function decrypt(ByVal sEncryptedVal As String, ByVal Password As String) As String
 
-        If Len(sQueryString) = 0 Then Return ""
+        If Len(sEncryptedVal) = 0 Then Return ""
         Dim des As New Security.Cryptography.TripleDESCryptoServiceProvider
         Dim md5 As New Security.Cryptography.MD5CryptoServiceProvider
         Try
-            Dim buffer() As Byte = Convert.FromBase64String(sQueryString)
+            Dim buffer() As Byte = Convert.FromBase64String(sEncryptedVal)
             des.Key = md5.ComputeHash(System.Text.Encoding.ASCII.GetBytes(Password))
-            des.IV = lbtVector
+            des.IV = initVector
             decrypt = System.Text.Encoding.UTF8.GetString(des.CreateDecryptor().TransformFinalBlock(buffer, 0, buffer.Length))
         Catch ex As Exception
             decrypt = ""
@@ -677,7 +672,7 @@ Module sysCore
         Try
             Dim buffer() As Byte = System.Text.Encoding.UTF8.GetBytes(sInputVal)
             des.Key = md5.ComputeHash(System.Text.Encoding.ASCII.GetBytes(Password))
-            des.IV = lbtVector
+            des.IV = initVector
             sInputVal = Convert.ToBase64String(des.CreateEncryptor().TransformFinalBlock(buffer, 0, buffer.Length))
             Return sInputVal
         Catch ex As Security.Cryptography.CryptographicException
@@ -706,13 +701,13 @@ Module sysCore
     Public Function SetImgOpacity(ByVal imgPic As System.Drawing.Image, ByVal imgOpac As Single) As System.Drawing.Image
         Try
             Dim bmp As System.Drawing.Bitmap = New System.Drawing.Bitmap(imgPic.Width, imgPic.Height)
-            Dim graphics_Renamed As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
-            Dim colormatrix_Renamed As New System.Drawing.Imaging.ColorMatrix()
+            Dim imgGraphics As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
+            Dim imgColorMatrix As New System.Drawing.Imaging.ColorMatrix()
             Dim imgAttribute As New System.Drawing.Imaging.ImageAttributes()
-            colormatrix_Renamed.Matrix33 = imgOpac
-            imgAttribute.SetColorMatrix(colormatrix_Renamed, System.Drawing.Imaging.ColorMatrixFlag.[Default], System.Drawing.Imaging.ColorAdjustType.Bitmap)
-            graphics_Renamed.DrawImage(imgPic, New System.Drawing.Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, imgPic.Width, imgPic.Height, System.Drawing.GraphicsUnit.Pixel, imgAttribute)
-            graphics_Renamed.Dispose()
+            imgColorMatrix.Matrix33 = imgOpac
+            imgAttribute.SetColorMatrix(imgColorMatrix, System.Drawing.Imaging.ColorMatrixFlag.[Default], System.Drawing.Imaging.ColorAdjustType.Bitmap)
+            imgGraphics.DrawImage(imgPic, New System.Drawing.Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, imgPic.Width, imgPic.Height, System.Drawing.GraphicsUnit.Pixel, imgAttribute)
+            imgGraphics.Dispose()
             imgAttribute.Dispose()
             Return bmp
         Catch ex As Exception
