@@ -5,9 +5,9 @@ Public Class sediStartForm
         panelName.Top = 0
         panelName.Left = panelNavigator.Width + 1
         Dim borderWidth As Integer = ((formOnWhichThisPanelLocated.Width - formOnWhichThisPanelLocated.ClientSize.Width) / 2)
-        Dim toolStripHeight As Integer = formOnWhichThisPanelLocated.Height - formOnWhichThisPanelLocated.ClientSize.Height - 2 * borderWidth
+        Dim captionHeight As Integer = formOnWhichThisPanelLocated.Height - formOnWhichThisPanelLocated.ClientSize.Height - 2 * borderWidth
         formOnWhichThisPanelLocated.Width = panelName.width + borderWidth * 2 + panelNavigator.Width
-        formOnWhichThisPanelLocated.Height = panelName.height + toolStripHeight + borderWidth * 2
+        formOnWhichThisPanelLocated.Height = panelName.height + captionHeight + borderWidth * 2
         formOnWhichThisPanelLocated.ResumeLayout()
         Application.DoEvents()
     End Sub
@@ -16,7 +16,7 @@ Public Class sediStartForm
     End Sub
     Dim letters As String = "CDEFGHIJKLMNOPQRSTUVWXYZ"
     Dim ignoredCheckChanges As Boolean = False
-    Private Sub startFormTest_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub sediStartForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If (sysConnect.sysInitialization(Me) = True) Then
             Me.Close()
         Else
@@ -226,11 +226,11 @@ Public Class sediStartForm
     End Sub
 
     Private Function getFreeLetter(ByVal letter As String, ByVal moveRight As Boolean, ByVal exceptThisPartitionNumber As String) As String
-        Dim be4Alphabet As String = letters
+        Dim freeLetters As String = letters
         For i As Integer = 1 To Len(letters)
             Dim singleLetter As String = Mid(letters, i, 1)
             If (sysCore.checkFolder(singleLetter & ":\") = True) Then
-                be4Alphabet = be4Alphabet.Replace(singleLetter, "")
+                freeLetters = freeLetters.Replace(singleLetter, "")
             End If
         Next
         Dim di As New IO.DirectoryInfo(sediProcedures.SD_Folder)
@@ -240,18 +240,18 @@ Public Class sediStartForm
             Dim getNumber As String() = dra.Name.Split("t"c)
             If (Not getNumber(0) = exceptThisPartitionNumber) Then
                 Dim ltr As String = sysCore.readINI("MAIN", "LAST-USED-LETTER", sediProcedures.SD_Folder & "\" & dra.Name, "")
-                If (Len(ltr) > 0) Then be4Alphabet = be4Alphabet.Replace(ltr, "")
+                If (Len(ltr) > 0) Then freeLetters = freeLetters.Replace(ltr, "")
             End If
         Next
-        Dim position As Integer = be4Alphabet.IndexOf(letter) + 1
+        Dim position As Integer = freeLetters.IndexOf(letter) + 1
         If (moveRight = True) Then
-            If (position = Len(be4Alphabet)) Then Return Mid(be4Alphabet, 1, 1) Else Return Mid(be4Alphabet, position + 1, 1)
+            If (position = Len(freeLetters)) Then Return Mid(freeLetters, 1, 1) Else Return Mid(freeLetters, position + 1, 1)
         Else
-            If (position = 1) Then Return Mid(be4Alphabet, Len(be4Alphabet), 1) Else Return Mid(be4Alphabet, position - 1, 1)
+            If (position = 1) Then Return Mid(freeLetters, Len(freeLetters), 1) Else Return Mid(freeLetters, position - 1, 1)
         End If
     End Function
 
-    Private Sub killThePartition(ByVal ppp As String, ByVal showWarnings As Boolean)
+    Private Sub killThePartition(ByVal partitionNumber As String, ByVal showWarnings As Boolean)
         If (showWarnings = True) Then
             Dim waitYouSure As MsgBoxResult
             waitYouSure = MsgBox(sysCore.getTranslation("121"), vbYesNo + vbInformation, softwareTitle)
@@ -268,14 +268,14 @@ Public Class sediStartForm
             End If
         End If
         Try
-            SetAttr(sediProcedures.SD_Folder & "\" & ppp & "trivio.ini", vbNormal)
-            sysCore.killFileIfExists(sediProcedures.SD_Folder & "\" & ppp & "trivio.ini")
-            SetAttr(sediProcedures.SD_Folder & "\" & ppp & ".png", vbNormal)
-            sysCore.killFileIfExists(sediProcedures.SD_Folder & "\" & ppp & ".png")
+            SetAttr(sediProcedures.SD_Folder & "\" & partitionNumber & "trivio.ini", vbNormal)
+            sysCore.killFileIfExists(sediProcedures.SD_Folder & "\" & partitionNumber & "trivio.ini")
+            SetAttr(sediProcedures.SD_Folder & "\" & partitionNumber & ".png", vbNormal)
+            sysCore.killFileIfExists(sediProcedures.SD_Folder & "\" & partitionNumber & ".png")
         Catch ex As Exception
         End Try
         Try
-            System.IO.Directory.Delete(sediProcedures.SD_Folder & "\" & ppp, True)
+            System.IO.Directory.Delete(sediProcedures.SD_Folder & "\" & partitionNumber, True)
         Catch ex As Exception
             If (showWarnings = True) Then MsgBox(getTranslation("124"), vbCritical, softwareTitle)
         End Try
@@ -387,20 +387,20 @@ Public Class sediStartForm
             System.Threading.Thread.Sleep(10)
             Application.DoEvents()
         Next
-        Dim don As String = ""
+        Dim recoveryAnswer As String = ""
         Try
             Dim myWebClient As New System.Net.WebClient
-            don = myWebClient.DownloadString(sysConnect.serverURL() & "/core-public/scripts4apps/hiddis-pass-recovery.pl?email=" & Uri.EscapeDataString(emailDelDUENO) & "&np=" & npass)
+            recoveryAnswer = myWebClient.DownloadString(sysConnect.serverURL() & "/core-public/scripts4apps/hiddis-pass-recovery.pl?email=" & Uri.EscapeDataString(emailDelDUENO) & "&np=" & npass)
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation, softwareTitle)
         End Try
         sysCore.panelHide(panelProcessing, Me)
         panelShowHIDDIS(panelAskPassword, Me)
-        If (don.IndexOf("[OK]") > -1) Then
+        If (recoveryAnswer.IndexOf("[OK]") > -1) Then
             sysCore.writeINI("SYSTEM", "MAIN", sysCore.encrypt(npass, sediProcedures.SD_ActivePartitionNumber & "trivio"), sediProcedures.SD_Folder & "\" & sediProcedures.SD_ActivePartitionNumber & "trivio.ini")
             MsgBox(sysCore.getTranslation("141"), vbInformation, softwareTitle)
         Else
-            MsgBox(don, vbExclamation, softwareTitle)
+            MsgBox(recoveryAnswer, vbExclamation, softwareTitle)
         End If
     End Sub
 
@@ -415,7 +415,7 @@ Public Class sediStartForm
         panelShowHIDDIS(panelProcessing, Me)
         sediProcedures.secretDisk_superWarning()
 
-        Dim veam As Boolean = sediProcedures.secretDisk_openDisk(Me.Label1.Text, sediProcedures.SD_ActivePartitionNumber)
+        sediProcedures.secretDisk_openDisk(Me.Label1.Text, sediProcedures.SD_ActivePartitionNumber)
         refreshDiskManagerWindow()
         sysCore.panelHide(panelProcessing, Me)
         panelShowHIDDIS(panelDiskOperations, Me)
