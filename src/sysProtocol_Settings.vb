@@ -267,8 +267,8 @@ Public Class sysProtocol_Settings
     End Sub
 
     Private Sub client_ProgressChanged(sender As Object, e As DownloadProgressChangedEventArgs)
-        Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
+        Dim bytesIn As Double = e.BytesReceived
+        Dim totalBytes As Double = e.TotalBytesToReceive
         Dim percentage As Double = bytesIn / totalBytes * 100
 
         updatesCaptionLabel.Text = getTranslation("S056") & vbCrLf & Int(bytesIn / 1024) & " Kb of " & Int(totalBytes / 1024) & " Kb, progress: " & Int(percentage) & "%"
@@ -480,10 +480,6 @@ Public Class sysProtocol_Settings
 
             Label9.Text = LanguageBox.SelectedItem & " - " & FinalStr
 
-            If Len(language_by_string) > 0 Or Len(language_face_string) > 0 Then
-                Label9.Text = Label9.Text
-            End If
-
         Catch ex As Exception
             Exit Sub
         End Try
@@ -516,11 +512,11 @@ Public Class sysProtocol_Settings
 
         Next
 
-        For Each installString As String In namesOfStaff
+        For Each staffEntry As String In namesOfStaff
             id += 1
-            Dim name As String = installString.Split("|")(0)
-            Dim lastname As String = installString.Split("|")(1)
-            Dim linkUrl As String = installString.Split("|")(2)
+            Dim name As String = staffEntry.Split("|")(0)
+            Dim lastname As String = staffEntry.Split("|")(1)
+            Dim linkUrl As String = staffEntry.Split("|")(2)
 
             If Len(linkUrl) > 0 Then
                 Dim nameLabel As New LinkLabel
@@ -588,11 +584,11 @@ Public Class sysProtocol_Settings
         panelName.Top = 0
         panelName.Left = PanelLEFT.Width
 
-        Dim wDiff As Integer = (Me.Width - ClientSize.Width) / 2
-        Dim hDiff As Integer = Me.Height - ClientSize.Height - 2 * wDiff
+        Dim borderWidth As Integer = (Me.Width - ClientSize.Width) / 2
+        Dim captionHeight As Integer = Me.Height - ClientSize.Height - 2 * borderWidth
 
-        Me.Width = panelName.width + wDiff * 2 + PanelLEFT.Width
-        Me.Height = PanelLEFT.Height + hDiff + wDiff * 2
+        Me.Width = panelName.width + borderWidth * 2 + PanelLEFT.Width
+        Me.Height = PanelLEFT.Height + captionHeight + borderWidth * 2
 
         Me.ResumeLayout()
         Application.DoEvents()
@@ -608,7 +604,7 @@ Public Class sysProtocol_Settings
 
 
     Private Sub Label22_Click(sender As Object, e As EventArgs) Handles Label22.Click
-        Clipboard.SetText(PCID.ToString, TextDataFormat.Text)
+        Clipboard.SetText(PCID(), TextDataFormat.Text)
         MsgBox("PCID copied to clipboard!", MsgBoxStyle.Information, JupiterSettings.softwareTitle)
     End Sub
 
