@@ -92,19 +92,20 @@ Module sysConnect
         Return serverURL() & "/core-public/goto.pl?page=" & pageName & "&scn=" & JupiterSettings.SCN & "&v=" & getApplicationVersion(True) & "&lang=" & getLanguage() & extra
     End Function
 
-    ' Sends the action to the server in the background, keeps each NAME=VALUE line of its answer (sSave)
+    ' Sends the action with this machine's PCID to the server in the background (WMI and the request
+    ' stay off the form's thread), keeps each NAME=VALUE line of its answer (sSave)
     ' and hands sysWorkFinishedSub "" or the error text on the form's thread
     Public Sub callingServer(ByVal theForm As Form, ByVal action As String)
         Dim workFinished As sysWorkFinishedDelegate = sysWorkFinishedSub
         Dim progressChange As sysProgressChangeDelegate = sysProgressChangeSub
-        Dim request As New Specialized.NameValueCollection
-        request.Add("action", action)
-        request.Add("pcid", PCID())
-        request.Add("version", getApplicationVersion(True))
-        request.Add("language", getLanguage())
-        request.Add("scn", JupiterSettings.SCN)
         Dim worker As New Threading.Thread(
             Sub()
+                Dim request As New Specialized.NameValueCollection
+                request.Add("action", action)
+                request.Add("pcid", PCID())
+                request.Add("version", getApplicationVersion(True))
+                request.Add("language", getLanguage())
+                request.Add("scn", JupiterSettings.SCN)
                 Dim errorText As String = ""
                 Try
                     Dim myWebClient As New System.Net.WebClient
