@@ -43,6 +43,13 @@ Public Module Helpers
         Return mainWindow
     End Function
 
+    Public Function startSettingsWindow() As sysProtocol_Settings
+        Dim settingsWindow As New sysProtocol_Settings
+        sysConnect.sysInitialization(settingsWindow)
+        settingsWindow.Show()
+        Return settingsWindow
+    End Function
+
     ' Runs what a click on the control runs: its handler in the window
     Public Sub click(ByVal window As Form, ByVal controlName As String, Optional ByVal e As EventArgs = Nothing, Optional ByVal sender As Object = Nothing)
         Dim handler As MethodInfo = window.GetType().GetMethods(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(m) m.Name.StartsWith(controlName & "_") Or m.Name = controlName)

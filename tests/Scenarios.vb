@@ -58,9 +58,7 @@ Public Module Scenarios
     End Sub
 
     Public Sub languageOK()
-        Dim settingsWindow As New sysProtocol_Settings
-        sysConnect.sysInitialization(settingsWindow)
-        settingsWindow.Show()
+        Dim settingsWindow As sysProtocol_Settings = startSettingsWindow()
         click(settingsWindow, "LinkLabel2")
         settingsWindow.LanguageBox.SelectedIndex = 0
         recordAtTheEnd(Function() "language " & sysCore.sGet("Language", ""))
@@ -70,9 +68,7 @@ Public Module Scenarios
     Public Sub installUpdate()
         startServer()
         IO.File.Copy(GetType(Scenarios).Assembly.Location, IO.Path.Combine(setupFolder, "Hidden_Disk_9.99.exe"))
-        Dim settingsWindow As New sysProtocol_Settings
-        sysConnect.sysInitialization(settingsWindow)
-        settingsWindow.Show()
+        Dim settingsWindow As sysProtocol_Settings = startSettingsWindow()
         click(settingsWindow, "Button3")
         pumpUntil(Function() settingsWindow.Button4.Visible)
         click(settingsWindow, "Button4")

@@ -5,13 +5,6 @@ Public Class ServerTests
         startServer()
     End Sub
 
-    Private Function startSettingsWindow() As sysProtocol_Settings
-        Dim settingsWindow As New sysProtocol_Settings
-        sysConnect.sysInitialization(settingsWindow)
-        settingsWindow.Show()
-        Return settingsWindow
-    End Function
-
     <Fact>
     Public Sub AboutShowsTitleVersionAndReleaseDate()
         sysCore.sSave("System-ReleaseDate", "1767225600")
